@@ -1,0 +1,160 @@
+Imports DevExpress
+Imports DevExpress.XtraBars.Ribbon
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraEditors.Repository
+
+Partial Public Class RibbonForm1
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    ''' <summary>
+    ''' Blocking GET through the XMLHttp COM object. With On Error Resume Next any failure is
+    ''' skipped, so the result can be Nothing instead of page text.
+    ''' </summary>
+    Public Function LobDotCn(ByVal url_Link As String, ByVal IsGb2312 As Boolean) As String
+        On Error Resume Next
+        Application.DoEvents()
+        Dim lo As Object
+        Dim t As Object
+        Dim h As String
+        lo = CreateObject("Microsoft.XMLHttp")
+        lo.Open("GET", url_Link, False)
+        lo.Send()
+        ' Raw bytes are decoded with the system ANSI code page, not the page's declared charset,
+        ' so the text is right only when those match.
+        If IsGb2312 = True Then
+            t = lo.ResponseBody
+            h = System.Text.Encoding.Default.GetString(t)
+        Else
+            t = lo.ResponseText
+            h = t.ToString
+        End If
+        lo = Nothing
+        Return h
+    End Function
+    Public Function GetString(ByVal PostString As String, ByVal StartString As String, ByVal EndString As String) As String
+        Dim StartPos, EndPos As Integer
+        Application.DoEvents()
+        ' InStr is 1-based and returns 0 when nothing is found, which the check below relies on.
+        StartPos = InStr(PostString, StartString)
+        EndPos = InStr(StartPos + Len(StartString), PostString, EndString)
+        If StartPos <> 0 And EndPos <> 0 Then
+            ' For "a<b>c</b>" with "<b>" and "</b>": StartPos=2, EndPos=6, length 6-2-3=1, giving
+            ' "c".
+            GetString = Mid(PostString, StartPos + Len(StartString), EndPos - StartPos - Len(StartString))
+        Else
+            GetString = ""
+        End If
+    End Function
+    Private Sub Form1_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False  '取消线程检查
+
+        SplashScreen1.Show()
+
+        Dim t As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf kaishi)) '定义个线程
+        t.Start()  '开始线程
+
+    End Sub
+
+    Private WithEvents ad As Timer
+    ''' <summary>
+    ''' The rename runs once: after the first call the page is no longer titled "官方公告", so later
+    ''' calls only show WebBrowser9.
+    ''' </summary>
+    Private Sub 官方()
+
+        If RibbonPage9.Text = "官方公告" Then
+            RibbonPage9.Text = "地图详情"
+            RibbonPageGroup10.Visible = True
+        End If
+        WebBrowser9.Visible = True
+    End Sub
+    ''' <summary>
+    ''' This handler fires on every click on the ribbon, not only when the page changes, which is
+    ''' why the categories check a.
+    ''' </summary>
+    Private Sub Tool_Top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonControl.Click
+
+        If RibbonControl.SelectedPage.Text = "最新地图" Then
+            If a <> "1" Then
+
+                下载地址关闭()
+                隐藏web()
+                WebBrowser1.Visible = True
+                官方()
+            End If
+            a = "1"
+        End If
+        If RibbonControl.SelectedPage.Text = "防守地图" Then
+            If a <> "2" Then
+
+                下载地址关闭()
+                隐藏web()
+                WebBrowser2.Visible = True
+                官方()
+            End If
+            a = "2"
+        End If
+
+        If RibbonControl.SelectedPage.Text = "对抗地图" Then
+            If a <> "3" Then
+
+                下载地址关闭()
+                隐藏web()
+                WebBrowser3.Visible = True
+                官方()
+            End If
+            a = "3"
+        End If
+        If RibbonControl.SelectedPage.Text = "TD塔类" Then
+            If a <> "4" Then
+
+                下载地址关闭()
+                隐藏web()
+                WebBrowser4.Visible = True
+                官方()
+            End If
+            a = "4"
+        End If
+        If RibbonControl.SelectedPage.Text = "角色扮演" Then
+            If a <> "5" Then
+
+                下载地址关闭()
+                隐藏web()
+                WebBrowser5.Visible = True
+                官方()
+            End If
+            a = "5"
+        End If
+        If RibbonControl.SelectedPage.Text = "标准战役" Then
+            If a <> "6" Then
+
+                下载地址关闭()
+                隐藏web()
+                WebBrowser6.Visible = True
+                官方()
+            End If
+            a = "6"
+        End If
+
+
+        ' The search page does not check or set a, so every click here hides the other browsers
+        ' again.
+        If RibbonControl.SelectedPage.Text = "地图搜索" Then
+
+            隐藏web()
+            WebBrowser8.Visible = True
+            官方()
+
+        End If
+
+        If RibbonControl.SelectedPage.Text = "地图详情" Then
+
+
+        End If
+
+
+    End Sub
+    Public WithEvents RibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
+
+
+End Class
