@@ -97,6 +97,7 @@ Partial Public Class RibbonForm1
         Catch ex As Exception
             tz.Caption = ex.Message.ToString
         End Try
+        Me.BeginInvoke(New MethodInvoker(AddressOf Timer1.Start))
     End Sub
     Private Sub 内页地图处理()
         shuju_zuixing = System.Text.RegularExpressions.Regex.Replace(shuju_zuixing, "<DIV class=\S*>", "")

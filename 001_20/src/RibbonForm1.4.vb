@@ -394,4 +394,125 @@ Partial Public Class RibbonForm1
 
         End If
     End Sub
+
+    Private Sub tdshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tdshang.ItemClick
+        '-----------TD塔类上一页-----------
+        tdys = tdys + 1
+        tdshang.Enabled = False
+        分类翻页("TD塔类", "5", "内页_TD塔类.html", tdys, tdys2, WebBrowser4, RibbonPageGroup6)
+        tdxia.Enabled = True
+        tdshang.Enabled = (tdys <> tdys2)
+    End Sub
+
+    Private Sub jsxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles jsxia.ItemClick
+        '-----------角色扮演下一页-----------
+        jsxia.Enabled = False
+        jsys = jsys - 1
+        分类翻页("角色扮演", "3", "内页_角色扮演.html", jsys, jsys2, WebBrowser5, RibbonPageGroup7)
+        jsxia.Enabled = True
+        jsshang.Enabled = True
+    End Sub
+
+    Private Sub jsshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles jsshang.ItemClick
+        '-----------角色扮演上一页-----------
+        jsys = jsys + 1
+        jsshang.Enabled = False
+        分类翻页("角色扮演", "3", "内页_角色扮演.html", jsys, jsys2, WebBrowser5, RibbonPageGroup7)
+        jsxia.Enabled = True
+        jsshang.Enabled = (jsys <> jsys2)
+    End Sub
+
+    Private Sub bzxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bzxia.ItemClick
+        '-----------标准战役下一页-----------
+        bzxia.Enabled = False
+        bzys = bzys - 1
+        分类翻页("标准战役", "4", "内页_标准战役.html", bzys, bzys2, WebBrowser6, RibbonPageGroup8)
+        bzxia.Enabled = True
+        bzshang.Enabled = True
+    End Sub
+
+    Private Sub bzshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bzshang.ItemClick
+        '-----------标准战役上一页-----------
+        bzys = bzys + 1
+        bzshang.Enabled = False
+        分类翻页("标准战役", "4", "内页_标准战役.html", bzys, bzys2, WebBrowser6, RibbonPageGroup8)
+        bzxia.Enabled = True
+        bzshang.Enabled = (bzys <> bzys2)
+    End Sub
+
+    ''' <summary>
+    ''' Loads page ys2 + 1 - ys of list List_bianhao, as the paging handlers above do: page 1 is
+    ''' List_bianhao.shtml, any other page List_bianhao_ys.shtml.
+    ''' </summary>
+    Private Sub 分类翻页(ByVal mingcheng As String, ByVal bianhao As String, ByVal wenjian As String, ByVal ys As Integer, ByVal ys2 As Integer, ByVal liulanqi As WebBrowser, ByVal zu As DevExpress.XtraBars.Ribbon.RibbonPageGroup)
+        tz.Caption = "正在加载" + mingcheng + "第" + (ys2 + 1 - ys).ToString + "页数据..."
+        If ys2 + 1 - ys = 1 Then
+            内页加载("http://war3.uuu9.com/Soft/List_" + bianhao + ".shtml", wenjian, liulanqi)
+        Else
+            内页加载("http://war3.uuu9.com/Soft/List_" + bianhao + "_" + ys.ToString + ".shtml", wenjian, liulanqi)
+        End If
+        zu.Text = " 第" + (ys2 + 1 - ys).ToString + "页"
+        tz.Caption = mingcheng + "第" + (ys2 + 1 - ys).ToString + "页数据加载完毕"
+    End Sub
+
+    Private Sub 内页加载(ByVal dizhi As String, ByVal wenjian As String, ByVal liulanqi As WebBrowser)
+        shuju_zuixing = ""
+        shuju = LobDotCn(dizhi, True)
+        shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
+        If shuju_zuixing = "" Then
+            shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
+        End If
+        内页地图处理()
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & wenjian, TextBox1.Text & shuju_zuixing.ToString, False)
+        liulanqi.Navigate(Application.StartupPath & "\" & wenjian)
+    End Sub
+
+    Private Sub soushuobatton_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles soushuobatton.ItemClick
+        If soushuotext.EditValue & "" = "" Then
+            MsgBox("请输入要搜索的地图名称。")
+            Exit Sub
+        End If
+        tz.Caption = "正在搜索地图..."
+        内页加载("http://war3.uuu9.com/Soft/Search.asp?Keyword=" + Uri.EscapeDataString(soushuotext.EditValue.ToString), "内页_地图搜索.html", WebBrowser8)
+        tz.Caption = "地图搜索完毕"
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        '-----------窗口淡入-----------
+        touming = touming + 5
+        Me.Opacity = touming / 100
+        If touming >= 100 Then
+            Timer1.Stop()
+            SplashScreen1.Close()
+        End If
+    End Sub
+
+    Private Sub ad_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ad.Tick
+        '-----------广告轮换，每次四条-----------
+        Dim tiaomu As New List(Of String)
+        For Each hang As String In Split(Replace(gg & "", vbCr, ""), vbLf)
+            If InStr(hang, "|") > 0 Then tiaomu.Add(hang)
+        Next
+        If tiaomu.Count = 0 Then Exit Sub
+        If pd >= tiaomu.Count Then pd = 0
+        Dim biaoqian() As Label = {Label1, Label2, Label3, Label4}
+        For i As Integer = 0 To 3
+            If pd + i < tiaomu.Count Then
+                biaoqian(i).Text = Split(tiaomu(pd + i), "|")(0)
+                biaoqian(i).Tag = Split(tiaomu(pd + i), "|")(1)
+            Else
+                biaoqian(i).Text = ""
+                biaoqian(i).Tag = Nothing
+            End If
+        Next
+        pd = pd + 4
+    End Sub
+
+    Private Sub Label1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.Click, Label2.Click, Label3.Click, Label4.Click
+        If sender.Tag IsNot Nothing Then Shell("explorer.exe " & sender.Tag)
+    End Sub
+
+    Private Sub BarEditItem1_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarEditItem1.ItemClick
+        Shell("explorer.exe http://www.mapsite.example")
+    End Sub
 End Class
