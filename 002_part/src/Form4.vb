@@ -192,7 +192,7 @@ Public Class Form4
                 s3 = s2
                 s2 = s1
                 s1 = fsize - dangqian
-                Dim avgSpeed As Long = (s1 + s3 + s3 + s4 + s5) / 4
+                Dim avgSpeed As Long = (s1 + s2 + s3 + s4 + s5) / 4
                 Label3.Text = "下载速度：" & danwei(avgSpeed) & "/S"
                 dangqian = fsize
                 ktime = FormatNumber(fsize / (j / 1000), 0)
