@@ -181,7 +181,7 @@ Namespace XtraBars.Ribbon
     Public Class RibbonPageGroup
         Inherits Component
         Private ReadOnly box As New GroupBox With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
-        Private ReadOnly links As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .Dock = DockStyle.Fill}
+        Private ReadOnly links As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .Location = New Point(3, 18)}
         Private isVisible As Boolean = True
         Private groupText As String = ""
         Friend Page As RibbonPage
