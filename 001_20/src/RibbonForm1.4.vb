@@ -504,6 +504,8 @@ Partial Public Class RibbonForm1
                 biaoqian(i).Text = ""
                 biaoqian(i).Tag = Nothing
             End If
+            ' Mono leaves some of the labels under the ribbon until they are raised.
+            biaoqian(i).BringToFront()
         Next
         pd = pd + 4
     End Sub
