@@ -35,7 +35,9 @@ Module Site
             Using client
                 Dim stream As NetworkStream = client.GetStream()
                 Dim reader As New StreamReader(stream, Encoding.ASCII)
-                Dim target As String = reader.ReadLine().Split(" "c)(1)
+                Dim request As String = reader.ReadLine()
+                If request Is Nothing Then Return
+                Dim target As String = request.Split(" "c)(1)
                 Do While reader.ReadLine() <> ""
                 Loop
                 Dim address As New Uri(target)
@@ -49,7 +51,7 @@ Module Site
                     Dim page As String = Answer(address.Host.ToLower(), address.AbsolutePath.ToLower(), address.Query)
                     If page IsNot Nothing Then body = Encoding.UTF8.GetBytes(page)
                 End If
-                Dim head As String = If(body Is Nothing, "HTTP/1.1 404 Not Found", "HTTP/1.1 200 OK") & vbCrLf &
+                Dim head As String = If(body Is Nothing, "HTTP/1.0 404 Not Found", "HTTP/1.0 200 OK") & vbCrLf &
                     "Content-Type: " & type & vbCrLf & "Content-Length: " & If(body Is Nothing, 0, body.Length) & vbCrLf & "Connection: close" & vbCrLf & vbCrLf
                 stream.Write(Encoding.ASCII.GetBytes(head), 0, head.Length)
                 If body Is Nothing Then Return
