@@ -11,6 +11,12 @@ Public MustInherit Class UiTest
     Private ReadOnly closer As New Timer With {.Interval = 100}
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
+    Shared Sub New()
+        ' The downloader never closes the response it reads the size from; it runs once a process,
+        ' while the tests run many downloads in one, through one proxy.
+        Net.ServicePointManager.DefaultConnectionLimit = 100
+    End Sub
+
     Protected Sub New()
         Directory.SetCurrentDirectory(Folder)
         Environment.SetEnvironmentVariable("EXPLORER_LOG", Path.Combine(Folder, "explorer.log"))

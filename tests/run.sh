@@ -6,4 +6,4 @@ cd "$(dirname "$0")/.."
 dotnet build tests/Tests.vbproj -nologo -v q
 source stubs/env.sh
 cd tests/bin/Debug/net48
-xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe Tests.dll -noappdomain -parallel none
+xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe Tests.dll -noappdomain -parallel none "$@"
