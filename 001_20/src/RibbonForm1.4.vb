@@ -445,14 +445,15 @@ Partial Public Class RibbonForm1
     ''' List_bianhao.shtml, any other page List_bianhao_ys.shtml.
     ''' </summary>
     Private Sub 分类翻页(ByVal mingcheng As String, ByVal bianhao As String, ByVal wenjian As String, ByVal ys As Integer, ByVal ys2 As Integer, ByVal liulanqi As WebBrowser, ByVal zu As DevExpress.XtraBars.Ribbon.RibbonPageGroup)
-        tz.Caption = "正在加载" + mingcheng + "第" + (ys2 + 1 - ys).ToString + "页数据..."
-        If ys2 + 1 - ys = 1 Then
+        Dim yeshu As Integer = ys2 + 1 - ys
+        tz.Caption = "正在加载" + mingcheng + "第" + yeshu.ToString + "页数据..."
+        If yeshu = 1 Then
             内页加载("http://war3.uuu9.com/Soft/List_" + bianhao + ".shtml", wenjian, liulanqi)
         Else
             内页加载("http://war3.uuu9.com/Soft/List_" + bianhao + "_" + ys.ToString + ".shtml", wenjian, liulanqi)
         End If
-        zu.Text = " 第" + (ys2 + 1 - ys).ToString + "页"
-        tz.Caption = mingcheng + "第" + (ys2 + 1 - ys).ToString + "页数据加载完毕"
+        zu.Text = " 第" + yeshu.ToString + "页"
+        tz.Caption = mingcheng + "第" + yeshu.ToString + "页数据加载完毕"
     End Sub
 
     Private Sub 内页加载(ByVal dizhi As String, ByVal wenjian As String, ByVal liulanqi As WebBrowser)
@@ -498,8 +499,9 @@ Partial Public Class RibbonForm1
         Dim biaoqian() As Label = {Label1, Label2, Label3, Label4}
         For i As Integer = 0 To 3
             If pd + i < tiaomu.Count Then
-                biaoqian(i).Text = Split(tiaomu(pd + i), "|")(0)
-                biaoqian(i).Tag = Split(tiaomu(pd + i), "|")(1)
+                Dim tiao() As String = Split(tiaomu(pd + i), "|")
+                biaoqian(i).Text = tiao(0)
+                biaoqian(i).Tag = tiao(1)
             Else
                 biaoqian(i).Text = ""
                 biaoqian(i).Tag = Nothing
