@@ -60,6 +60,7 @@ Public Class DownloaderTests
 
     <Fact>
     Public Sub StartedAloneItSaysTheSettingsFileIsMissingAndCloses()
+        File.Delete(Downurl)
         Using downloader As Process = StartDownloader(NewFolder())
             Dim box As String = Nothing
             Assert.True(WaitFor(Function()
@@ -101,6 +102,11 @@ Public Class DownloaderTests
         Assert.True(form.Button3.Enabled)
         Dim chosen As String = NewFolder()
         form.TextBox1.Text = chosen & "\"
+        ' A failed download shows its error and leaves the window ready for another try.
+        form.TextBox10.Text = "http://down.uuu9.com/war3/999.zip"
+        form.Button3.PerformClick()
+        Assert.True(WaitFor(Function() form.zt.ForeColor = Color.Red AndAlso form.Button3.Enabled AndAlso form.TextBox1.Enabled))
+        form.TextBox10.Text = larger
         form.Button3.PerformClick()
         Assert.True(WaitFor(Function() form.zt.Text.StartsWith("正在下载文件，已经用时") AndAlso form.Label3.Text.EndsWith("KB/S")))
         Assert.True(WaitFor(Function() form.Button3.Enabled, 60), form.zt.Text)
@@ -120,7 +126,7 @@ Public Class DownloaderTests
         form.s1 = 409600
         form.daxiao()
         ' Samples, newest first: 0, 409600, 0, 0, 0.
-        Assert.Equal("下载速度：100KB/S", form.Label3.Text)
+        Assert.Equal("下载速度：80KB/S", form.Label3.Text)
     End Sub
 
     <Fact>
@@ -146,6 +152,7 @@ Public Class DownloaderTests
         File.Delete(batch)
         form.Button3.PerformClick()
         Assert.True(WaitFor(Function() File.Exists(batch), 60))
+        Assert.True(WaitFor(Function() form.Button3.Enabled))
         Dim archive As String = """" & chosen & "dralarex.org提供下载_101.zip"""
         Assert.Equal("@echo off" & vbCrLf & "cls" & vbCrLf & "title 自动解压地图文件" & vbCrLf & "7-Zip\7z x -aos " & archive & " -o""" & extract & """ *.w3?" & vbCrLf & "del /q/s/f " & archive, File.ReadAllText(batch))
     End Sub

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Drives the forms as a user and the browser engine would: pumps the message loop, clicks the
-''' controls the ribbon draws, closes each message box and dialog as it opens and keeps its text.
+''' controls the ribbon draws, answers each message box and dialog with OK as it opens and keeps its text.
 ''' </summary>
 Public MustInherit Class UiTest
     Implements IDisposable
@@ -11,13 +11,9 @@ Public MustInherit Class UiTest
     Private ReadOnly closer As New Timer With {.Interval = 100}
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    Shared Sub New()
-        ' The downloader never closes the response it reads the size from; it runs once a process,
-        ' while the tests run many downloads in one, through one proxy.
-        Net.ServicePointManager.DefaultConnectionLimit = 100
-    End Sub
-
     Protected Sub New()
+        ' A control changed from a thread other than its own then throws, and the job fails.
+        Control.CheckForIllegalCrossThreadCalls = True
         Directory.SetCurrentDirectory(Folder)
         Environment.SetEnvironmentVariable("EXPLORER_LOG", Path.Combine(Folder, "explorer.log"))
         File.Delete(Path.Combine(Folder, "explorer.log"))
@@ -30,7 +26,8 @@ Public MustInherit Class UiTest
             If dialog.GetType().Assembly IsNot GetType(Form).Assembly Then Continue For
             Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", Hidden)
             If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(dialog)))
-            dialog.Close()
+            ' OK, as a user who has chosen in the dialog.
+            dialog.AcceptButton.PerformClick()
         Next
     End Sub
 

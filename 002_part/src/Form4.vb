@@ -31,7 +31,7 @@ Public Class Form4
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            If My.Computer.FileSystem.FileExists("downurl.ini") = False Then
+            If My.Computer.FileSystem.FileExists(Application.StartupPath & "\downurl.ini") = False Then
                 MessageBox.Show("未找到配置文件", "请不要单独运行", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                 Me.Close()
                 Exit Sub
@@ -103,72 +103,81 @@ Public Class Form4
         Try
 
 
-            My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
 
 
             My.Computer.FileSystem.CreateDirectory(TextBox1.Text)
             fpath = TextBox1.Text.ToString & "dralarex.org提供下载_" & TextBox2.Text.ToString
-            TextBox3.Text = fpath
+            jiemian(Sub() TextBox3.Text = fpath)
 
-            Label4.Text = "保存路径："
+            jiemian(Sub() Label4.Text = "保存路径：")
 
 
-            zt.Text = "正在获取文件大小..."
+            jiemian(Sub() zt.Text = "正在获取文件大小...")
             Dim request As System.Net.WebRequest
             request = System.Net.WebRequest.Create(TextBox10.Text)
             Dim response As System.Net.WebResponse = request.GetResponse
             j = response.ContentLength.ToString
-            Label1.Text = "文件大小：" & danwei(j)
-            zt.Text = "开始下载文件..."
+            response.Close()
+            jiemian(Sub() Label1.Text = "文件大小：" & danwei(j))
+            jiemian(Sub() zt.Text = "开始下载文件...")
 
             Dim shikaishi As New MyInvoke(AddressOf jishikaishi)
             Me.BeginInvoke(shikaishi)
             Dim fr As New Net.WebClient()
             fr.DownloadFile(TextBox10.Text, fpath)
-            Label2.Text = "已经下载：" & danwei(j)
-            ProgressBar1.Value = 100
+            jiemian(Sub() Label2.Text = "已经下载：" & danwei(j))
+            jiemian(Sub() ProgressBar1.Value = 100)
             Dim news As String = "文件下载结束，共用时 " & miao & " 秒"
-            zt.Text = news
+            jiemian(Sub() zt.Text = news)
             Dim shijieshu As New MyInvoke(AddressOf jishijieshu)
 
             Me.BeginInvoke(shijieshu)
-            Label3.Text = "下载完成"
-            ProgressBar1.Value = 1000
+            jiemian(Sub() Label3.Text = "下载完成")
+            jiemian(Sub() ProgressBar1.Value = 1000)
             If panduan.Text = "gengxin" Then
-                Shell(Application.StartupPath & "\dralarex.org提供下载_更新.exe")
+                Shell("""" & Application.StartupPath & "\dralarex.org提供下载_更新.exe""")
             End If
             If CheckBox4.Checked = True Then
                 Dim batArchive As String = BatchQuoted(TextBox1.Text & "dralarex.org提供下载_" & TextBox2.Text)
                 Dim batTarget As String = BatchQuoted(TextBox5.Text)
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\7z.bat", "@echo off" & vbCrLf & "cls" & vbCrLf & "title 自动解压地图文件" & vbCrLf & "7-Zip\7z x -aos " & batArchive & " -o" & batTarget & " *.w3?" & vbCrLf & "del /q/s/f " & batArchive, False, System.Text.Encoding.Default)
-                Shell(Application.StartupPath & "\7z.bat")
+                Shell("""" & Application.StartupPath & "\7z.bat""")
             End If
-            Button3.Enabled = True
-            Button1.Enabled = True
-            TextBox1.Enabled = True
-            Timer1.Enabled = False
-            Timer2.Enabled = False
-            TextBox2.Enabled = True
-            TextBox5.Enabled = True
-            Button2.Enabled = True
             If CheckBox2.Checked = True Then
-                Me.Close()
+                jiemian(AddressOf Me.Close)
             End If
         Catch ex1 As Exception
             Try
-                zt.Text = ex1.Message.ToString
-                zt.ForeColor = Color.Red
+                jiemian(Sub() zt.Text = ex1.Message.ToString)
+                jiemian(Sub() zt.ForeColor = Color.Red)
             Catch ex11 As Exception
 
             End Try
 
+        Finally
+            jiemian(Sub()
+                        Button3.Enabled = True
+                        Button1.Enabled = True
+                        TextBox1.Enabled = True
+                        Timer1.Enabled = False
+                        Timer2.Enabled = False
+                        TextBox2.Enabled = True
+                        TextBox5.Enabled = True
+                        Button2.Enabled = True
+                    End Sub)
         End Try
+    End Sub
+    ''' <summary>Runs a change to the window's controls on the window's own thread.</summary>
+    Private Sub jiemian(ByVal gai As MyInvoke)
+        Me.Invoke(gai)
     End Sub
     Private Shared Function BatchQuoted(ByVal value As String) As String
         Dim text As String = value.Replace(Chr(34), "").Replace(vbCr, "").Replace(vbLf, "").Replace("%", "%%")
         Return Chr(34) & text & Chr(34)
     End Function
     Public Sub jishikaishi()
+        miao = 0 : dangqian = 0 : s1 = 0 : s2 = 0 : s3 = 0 : s4 = 0 : s5 = 0
         Timer1.Enabled = True
         Timer2.Enabled = True
     End Sub
@@ -192,11 +201,12 @@ Public Class Form4
                 s3 = s2
                 s2 = s1
                 s1 = fsize - dangqian
-                Dim avgSpeed As Long = (s1 + s2 + s3 + s4 + s5) / 4
+                Dim avgSpeed As Long = (s1 + s2 + s3 + s4 + s5) / 5
                 Label3.Text = "下载速度：" & danwei(avgSpeed) & "/S"
                 dangqian = fsize
                 ktime = FormatNumber(fsize / (j / 1000), 0)
                 If ktime > 1000 Then ktime = 1000
+                If ktime < 0 Then ktime = 0
                 ProgressBar1.Value = ktime
             End If
         Catch ex As Exception
@@ -213,16 +223,16 @@ Public Class Form4
         If (daxiaos / 1024) > 1024 Then danwei = FormatNumber(daxiaos / 1024 / 1024, 1) & "MB" Else danwei = FormatNumber(daxiaos / 1024, 0) & "KB"
     End Function
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
-        My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
 
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Try
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             TextBox1.Text = FolderBrowserDialog1.SelectedPath & "\"
-            My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
 
         Catch ex As Exception
 
@@ -236,7 +246,7 @@ Public Class Form4
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -273,7 +283,7 @@ Public Class Form4
     End Sub
 
     Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
-        My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
         If CheckBox3.Checked = True Then
             Me.TopMost = True
         Else
@@ -287,9 +297,9 @@ Public Class Form4
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             TextBox5.Text = FolderBrowserDialog1.SelectedPath & "\"
-            My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
 
         Catch ex As Exception
 
@@ -297,7 +307,7 @@ Public Class Form4
     End Sub
 
     Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
-        My.Computer.FileSystem.WriteAllText("data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\data.ini", "Directory[" & TextBox1.Text & "]" & vbCrLf & "Auto[" & CheckBox1.Checked.ToString & "]" & vbCrLf & "Exit[" & CheckBox2.Checked.ToString & "]" & vbCrLf & "Top[" & CheckBox3.Checked.ToString & "]" & vbCrLf & "Jy[" & TextBox5.Text & "]" & vbCrLf & "Jysz[" & CheckBox4.Checked.ToString & "]", False)
 
     End Sub
 
