@@ -41,6 +41,8 @@ Public Class MainWindowTests
         For Each list In lists
             Dim html As String = Page("内页_" & list.Key & ".html")
             Assert.StartsWith(form.TextBox1.Text, html)
+            ' Marked as from the Internet, so the browser runs the site's page in that zone.
+            Assert.StartsWith("<!-- saved from url=(0014)about:internet -->", html)
             Assert.Equal(3, html.Split({"<th width=""1200"""}, StringSplitOptions.None).Length - 1)
             For Each map As String In list.Value
                 Assert.Contains(">" & map & "</a>", html)
@@ -49,6 +51,23 @@ Public Class MainWindowTests
         Next
         Assert.Equal({7, 2, 2, 2, 2, 2}, {"zxys2", "fsys2", "dkys2", "tdys2", "jsys2", "bzys2"}.Select(Function(n) CInt(Field(form, n))))
         Assert.Contains("<li>西岭之战：在西岭山脉阻击来犯之敌。</li>", Page("首页.html"))
+        ' The load above ran with the cross-thread check on, so the loading thread changed no control itself.
+        Assert.True(Control.CheckForIllegalCrossThreadCalls)
+    End Sub
+
+    <Fact>
+    Public Sub AListThatCannotBeReadLeavesTheOtherListsAndTheNewsLoading()
+        Dim site As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New SiteDown With {.Site = site, .Down = "List_22"}
+        File.Delete(Path.Combine(Folder, "首页.html"))
+        Try
+            Dim form As RibbonForm1 = Open()
+            Assert.Equal("所有数据加载完毕。", form.tz.Caption)
+            Assert.True(form.RibbonControl.Enabled)
+            Assert.Contains("<li>西岭之战：在西岭山脉阻击来犯之敌。</li>", Page("首页.html"))
+        Finally
+            Net.WebRequest.DefaultWebProxy = site
+        End Try
     End Sub
 
     <Fact>
@@ -167,8 +186,13 @@ Public Class MainWindowTests
         Finally
             Process.Start("pkill", "-f 魔兽地图内置下载器.exe").WaitForExit()
         End Try
-        Directory.SetCurrentDirectory(Path.GetTempPath())
-        ClickButton(form.RibbonControl, "内置电信下载")
+        Dim downloader As String = Path.Combine(Folder, "魔兽地图内置下载器.exe")
+        File.Move(downloader, downloader & ".bak")
+        Try
+            ClickButton(form.RibbonControl, "内置电信下载")
+        Finally
+            File.Move(downloader & ".bak", downloader)
+        End Try
         Assert.Equal({"""魔兽地图内置下载器.exe""不存在，请不要删除或更改此文件！"}, Messages)
         Assert.False(File.Exists(downurl))
     End Sub
@@ -191,14 +215,15 @@ Public Class MainWindowTests
         Assert.True(WaitFor(Function() Opened() = "http://www.mapsite.example" & vbLf))
     End Sub
 
-    ''' <summary>A proxy that reaches the site stand-in, but nothing for the news host.</summary>
-    Private Class NewsDown
+    ''' <summary>A proxy that reaches the site stand-in, but nothing for the addresses that hold Down.</summary>
+    Private Class SiteDown
         Implements Net.IWebProxy
         Public Site As Net.IWebProxy
+        Public Down As String
         Public Property Credentials As Net.ICredentials Implements Net.IWebProxy.Credentials
 
         Public Function GetProxy(ByVal destination As Uri) As Uri Implements Net.IWebProxy.GetProxy
-            Return If(destination.Host = "blog.example", New Uri("http://127.0.0.1:1"), Site.GetProxy(destination))
+            Return If(destination.AbsoluteUri.Contains(Down), New Uri("http://127.0.0.1:1"), Site.GetProxy(destination))
         End Function
 
         Public Function IsBypassed(ByVal host As Uri) As Boolean Implements Net.IWebProxy.IsBypassed
@@ -209,7 +234,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub WithoutTheNewsTheWarningShowsAndTheOfficialSiteOpens()
         Dim site As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        Net.WebRequest.DefaultWebProxy = New NewsDown With {.Site = site}
+        Net.WebRequest.DefaultWebProxy = New SiteDown With {.Site = site, .Down = "//blog.example/"}
         Try
             Dim form As RibbonForm1 = Open()
             Assert.Equal({"获取官方新闻失败，无法确保正常版本，将会弹出官方网站。"}, Messages)

@@ -35,7 +35,7 @@ Public Class Form1
 
     Public Function LobDotCn(ByVal url_Link As String, ByVal IsGb2312 As Boolean) As String
         On Error Resume Next
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
         Dim ResponseBody, temp
         Dim GetHtml
         GetHtml = CreateObject("Microsoft.XMLHttp")
@@ -54,7 +54,7 @@ Public Class Form1
         LobDotCn = temp & ""
     End Function
     Public Function GetString(ByVal PostString As String, ByVal StartString As String, ByVal EndString As String) As String
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
         Dim Str1 As Integer, str2 As Integer
         str1 = InStr(PostString, StartString)
         str2 = InStr(str1 + Len(StartString), PostString, EndString)
@@ -66,15 +66,19 @@ Public Class Form1
     End Function
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Control.CheckForIllegalCrossThreadCalls = False
         Dim jiazai As New System.Threading.Thread(AddressOf kaishi)
         jiazai.Start()
     End Sub
 
+    ''' <summary>Runs a change to the window's controls on the window's own thread.</summary>
+    Private Sub 界面(ByVal gai As MethodInvoker)
+        Invoke(gai)
+    End Sub
+
     Private Sub kaishi()
         Try
-            tz.Text = "开始初始化内页-最新地图。"
-            文字滚动处理()
+            界面(Sub() tz.Text = "开始初始化内页-最新地图。")
+            界面(AddressOf 文字滚动处理)
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/Soft/List_22.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
@@ -82,100 +86,101 @@ Public Class Form1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
 
-            zxys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            zxys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             zxys = zxys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
-            WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
+            界面(Sub() WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "内页最新地图加载完毕，开始初始化内页_防守地图。"
-            文字滚动处理()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页最新地图加载完毕，开始初始化内页_防守地图。")
+            界面(AddressOf 文字滚动处理)
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_1.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            fsys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            fsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             fsys = fsys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
-            WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
+            界面(Sub() WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "内页防守地图加载完毕，开始初始化内页_对抗地图。"
-            文字滚动处理()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页防守地图加载完毕，开始初始化内页_对抗地图。")
+            界面(AddressOf 文字滚动处理)
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_2.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            dkys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            dkys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             dkys = dkys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
-            WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
+            界面(Sub() WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "内页对抗地图加载完毕，开始初始化内页_TD塔类地图。"
-            文字滚动处理()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页对抗地图加载完毕，开始初始化内页_TD塔类地图。")
+            界面(AddressOf 文字滚动处理)
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_5.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            tdys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            tdys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             tdys = tdys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing.ToString, False)
-            WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html")
+            界面(Sub() WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "内页TD塔类加载完毕，开始初始化内页_角色扮演地图。"
-            文字滚动处理()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页TD塔类加载完毕，开始初始化内页_角色扮演地图。")
+            界面(AddressOf 文字滚动处理)
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_3.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            jsys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            jsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             jsys = jsys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_角色扮演.html", TextBox1.Text & shuju_zuixing.ToString, False)
-            WebBrowser5.Navigate(Application.StartupPath & "\内页_角色扮演.html")
+            界面(Sub() WebBrowser5.Navigate(Application.StartupPath & "\内页_角色扮演.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "内页角色扮演加载完毕，开始初始化内页_标准战役地图。"
-            文字滚动处理()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页角色扮演加载完毕，开始初始化内页_标准战役地图。")
+            界面(AddressOf 文字滚动处理)
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_4.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            bzys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            bzys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             bzys = bzys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_标准战役.html", TextBox1.Text & shuju_zuixing.ToString, False)
-            WebBrowser6.Navigate(Application.StartupPath & "\内页_标准战役.html")
+            界面(Sub() WebBrowser6.Navigate(Application.StartupPath & "\内页_标准战役.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "正在加载官方新闻。"
-            文字滚动处理()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "正在加载官方新闻。")
+            界面(AddressOf 文字滚动处理)
             Dim xinwenshuju As String
             xinwenshuju = LobDotCn("http://blog.example/s/news.html", False)
             xinwenshuju = GetString(xinwenshuju, "[[[[[", "]]]]]")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\首页.html", TextBox1.Text & xinwenshuju, False)
-            WebBrowser7.Navigate(Application.StartupPath & "\首页.html")
+            界面(Sub() WebBrowser7.Navigate(Application.StartupPath & "\首页.html"))
 
-            tz.Text = jilu.Text & vbCrLf & "所有数据加载完毕。"
-            文字滚动处理()
-            Me.Height = "597"
-            下一页全开()
+            界面(Sub() tz.Text = jilu.Text & vbCrLf & "所有数据加载完毕。")
+            界面(AddressOf 文字滚动处理)
+            界面(Sub() Me.Height = "597")
+            界面(AddressOf 下一页全开)
         Catch ex As Exception
-            MsgBox(ex.ToString)
-            tz.Text = ex.Message.ToString
+            界面(Sub() MsgBox(ex.ToString))
+            界面(Sub() tz.Text = ex.Message.ToString)
         End Try
     End Sub
     Private Sub 内页地图处理()
+        If shuju_zuixing = "" Then Exit Sub
         shuju_zuixing = Regex.Replace(shuju_zuixing, "<DIV class=\S*>", "")
         shuju_zuixing = Replace(shuju_zuixing, "</DIV>", "")
         shuju_zuixing = Replace(shuju_zuixing, "地 图 简 介", "地图简介")
@@ -199,12 +204,12 @@ Public Class Form1
         文字滚动处理()
     End Sub
     Private Sub 下一页全开()
-        zxxia.Enabled = True
-        fsxia.Enabled = True
-        dkxia.Enabled = True
-        tdxia.Enabled = True
-        jsxia.Enabled = True
-        bzxia.Enabled = True
+        zxxia.Enabled = (zxys > 1)
+        fsxia.Enabled = (fsys > 1)
+        dkxia.Enabled = (dkys > 1)
+        tdxia.Enabled = (tdys > 1)
+        jsxia.Enabled = (jsys > 1)
+        bzxia.Enabled = (bzys > 1)
     End Sub
 
     Private Sub zxxia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zxxia.Click
@@ -225,7 +230,7 @@ Public Class Form1
             GroupControl1.Text = " 第" & (zxys2 + 1 - zxys).ToString & "页"
             tz.Text = jilu.Text & vbCrLf & "最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据加载完毕"
             文字滚动处理()
-            zxxia.Enabled = True
+            zxxia.Enabled = (zxys > 1)
             zxshang.Enabled = True
         Else
             tz.Text = jilu.Text & vbCrLf & "正在加载最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据..."
@@ -242,7 +247,7 @@ Public Class Form1
             GroupControl1.Text = " 第" & (zxys2 + 1 - zxys).ToString & "页"
             tz.Text = jilu.Text & vbCrLf & "最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据加载完毕"
             文字滚动处理()
-            zxxia.Enabled = True
+            zxxia.Enabled = (zxys > 1)
             zxshang.Enabled = True
         End If
     End Sub

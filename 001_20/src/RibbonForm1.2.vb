@@ -12,7 +12,7 @@ Partial Public Class RibbonForm1
     ''' </summary>
     Public Function LobDotCn(ByVal url_Link As String, ByVal IsGb2312 As Boolean) As String
         On Error Resume Next
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
         Dim lo As Object
         Dim t As Object
         Dim h As String
@@ -33,7 +33,7 @@ Partial Public Class RibbonForm1
     End Function
     Public Function GetString(ByVal PostString As String, ByVal StartString As String, ByVal EndString As String) As String
         Dim StartPos, EndPos As Integer
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
         ' InStr is 1-based and returns 0 when nothing is found, which the check below relies on.
         StartPos = InStr(PostString, StartString)
         EndPos = InStr(StartPos + Len(StartString), PostString, EndString)
@@ -46,13 +46,16 @@ Partial Public Class RibbonForm1
         End If
     End Function
     Private Sub Form1_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False  '取消线程检查
-
         SplashScreen1.Show()
 
         Dim t As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf kaishi)) '定义个线程
         t.Start()  '开始线程
 
+    End Sub
+
+    ''' <summary>Runs a change to the window's controls on the window's own thread.</summary>
+    Private Sub 界面(ByVal gai As MethodInvoker)
+        Invoke(gai)
     End Sub
 
     Private WithEvents ad As Timer

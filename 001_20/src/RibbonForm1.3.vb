@@ -5,101 +5,102 @@ Partial Public Class RibbonForm1
 
     Private Sub kaishi()
         Try
-            tz.Caption = "开始初始化内页-最新地图。"
+            界面(Sub() tz.Caption = "开始初始化内页-最新地图。")
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/Soft/List_22.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            zxys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            zxys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             zxys = zxys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
-            WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
-            tz.Caption = "内页最新地图加载完毕，开始初始化内页_防守地图。"
+            界面(Sub() WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html"))
+            界面(Sub() tz.Caption = "内页最新地图加载完毕，开始初始化内页_防守地图。")
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_1.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            fsys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            fsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             fsys = fsys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
-            WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
-            tz.Caption = "内页防守地图加载完毕，开始初始化内页_对抗地图。"
+            界面(Sub() WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html"))
+            界面(Sub() tz.Caption = "内页防守地图加载完毕，开始初始化内页_对抗地图。")
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_2.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            dkys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            dkys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             dkys = dkys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
-            WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
-            tz.Caption = "内页对抗地图加载完毕，开始初始化内页_TD塔类地图。"
+            界面(Sub() WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html"))
+            界面(Sub() tz.Caption = "内页对抗地图加载完毕，开始初始化内页_TD塔类地图。")
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_5.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            tdys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            tdys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             tdys = tdys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text + shuju_zuixing.ToString, False)
-            WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html")
-            tz.Caption = "内页TD塔类加载完毕，开始初始化内页_角色扮演地图。"
+            界面(Sub() WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html"))
+            界面(Sub() tz.Caption = "内页TD塔类加载完毕，开始初始化内页_角色扮演地图。")
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_3.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            jsys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            jsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             jsys = jsys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_角色扮演.html", TextBox1.Text + shuju_zuixing.ToString, False)
-            WebBrowser5.Navigate(Application.StartupPath & "\内页_角色扮演.html")
-            tz.Caption = "内页角色扮演加载完毕，开始初始化内页_标准战役地图。"
+            界面(Sub() WebBrowser5.Navigate(Application.StartupPath & "\内页_角色扮演.html"))
+            界面(Sub() tz.Caption = "内页角色扮演加载完毕，开始初始化内页_标准战役地图。")
             shuju_zuixing = ""
             shuju = LobDotCn("http://war3.uuu9.com/soft/List_4.shtml", True)
             shuju_zuixing = GetString(shuju, "<H2>下载列表</H2></DIV>", "</DIV></DIV></DIV></DIV>")
             If shuju_zuixing = "" Then
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
-            bzys2 = GetString(shuju_zuixing, "页次:1/", " ")
+            bzys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             bzys = bzys2
             内页地图处理()
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_标准战役.html", TextBox1.Text + shuju_zuixing.ToString, False)
-            WebBrowser6.Navigate(Application.StartupPath & "\内页_标准战役.html")
-            tz.Caption = "正在加载官方新闻。"
+            界面(Sub() WebBrowser6.Navigate(Application.StartupPath & "\内页_标准战役.html"))
+            界面(Sub() tz.Caption = "正在加载官方新闻。")
             gfxw = LobDotCn("http://blog.example/item/news.html", False)
             If gfxw = "" Then
-                MessageBox.Show("获取官方新闻失败，无法确保正常版本，将会弹出官方网站。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                界面(Sub() MessageBox.Show("获取官方新闻失败，无法确保正常版本，将会弹出官方网站。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1))
                 Shell("explorer.exe http://www.maptool.example", AppWinStyle.MinimizedFocus)
             End If
             gfxw2 = GetString(gfxw, "[[[[[", "]]]]]")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\首页.html", TextBox1.Text + gfxw2, False)
-            WebBrowser7.Navigate(Application.StartupPath & "\首页.html")
+            界面(Sub() WebBrowser7.Navigate(Application.StartupPath & "\首页.html"))
             gfxw2 = GetString(gfxw, "&lt;&lt;&lt;&lt;", "&gt;&gt;&gt;&gt;")
             gg = GetString(gfxw, "{{{{{", "}}}}}")
-            TextBox3.Text = gg
-            WebBrowser9.Navigate(gfxw2)
-            tz.Caption = "所有数据加载完毕。"
-            下一页全开()
-            RibbonControl.Enabled = True
+            界面(Sub() TextBox3.Text = gg)
+            界面(Sub() WebBrowser9.Navigate(gfxw2))
+            界面(Sub() tz.Caption = "所有数据加载完毕。")
+            界面(AddressOf 下一页全开)
+            界面(Sub() RibbonControl.Enabled = True)
 
         Catch ex As Exception
-            tz.Caption = ex.Message.ToString
+            界面(Sub() tz.Caption = ex.Message.ToString)
         End Try
         Me.BeginInvoke(New MethodInvoker(AddressOf Timer1.Start))
     End Sub
     Private Sub 内页地图处理()
+        If shuju_zuixing = "" Then Exit Sub
         shuju_zuixing = System.Text.RegularExpressions.Regex.Replace(shuju_zuixing, "<DIV class=\S*>", "")
         shuju_zuixing = Replace(shuju_zuixing, "</DIV>", "")
         shuju_zuixing = Replace(shuju_zuixing, "地 图 简 介", "地图简介")
@@ -117,12 +118,12 @@ Partial Public Class RibbonForm1
 
     End Sub
     Private Sub 下一页全开()
-        zxxia.Enabled = True
-        fsxia.Enabled = True
-        dkxia.Enabled = True
-        tdxia.Enabled = True
-        jsxia.Enabled = True
-        bzxia.Enabled = True
+        zxxia.Enabled = (zxys > 1)
+        fsxia.Enabled = (fsys > 1)
+        dkxia.Enabled = (dkys > 1)
+        tdxia.Enabled = (tdys > 1)
+        jsxia.Enabled = (jsys > 1)
+        bzxia.Enabled = (bzys > 1)
     End Sub
     Private Sub zxxia_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zxxia.ItemClick
         zxxia.Enabled = False
@@ -141,7 +142,7 @@ Partial Public Class RibbonForm1
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             RibbonPageGroup3.Text = " 第" + (zxys2 + 1 - zxys).ToString + "页"
             tz.Caption = "最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据加载完毕"
-            zxxia.Enabled = True
+            zxxia.Enabled = (zxys > 1)
             zxshang.Enabled = True
         Else
             tz.Caption = "正在加载最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据..."
@@ -156,7 +157,7 @@ Partial Public Class RibbonForm1
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             RibbonPageGroup3.Text = " 第" + (zxys2 + 1 - zxys).ToString + "页"
             tz.Caption = "最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据加载完毕"
-            zxxia.Enabled = True
+            zxxia.Enabled = (zxys > 1)
             zxshang.Enabled = True
         End If
     End Sub
@@ -278,7 +279,7 @@ Partial Public Class RibbonForm1
             WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
             RibbonPageGroup4.Text = " 第" + (fsys2 + 1 - fsys).ToString + "页"
             tz.Caption = "防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据加载完毕"
-            fsxia.Enabled = True
+            fsxia.Enabled = (fsys > 1)
             fsshang.Enabled = True
         Else
             tz.Caption = "正在加载防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据..."
@@ -293,7 +294,7 @@ Partial Public Class RibbonForm1
             WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
             RibbonPageGroup4.Text = " 第" + (fsys2 + 1 - fsys).ToString + "页"
             tz.Caption = "防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据加载完毕"
-            fsxia.Enabled = True
+            fsxia.Enabled = (fsys > 1)
             fsshang.Enabled = True
         End If
     End Sub

@@ -82,7 +82,7 @@ Partial Public Class RibbonForm1
             WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
             RibbonPageGroup5.Text = " 第" + (dkys2 + 1 - dkys).ToString + "页"
             tz.Caption = "对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据加载完毕"
-            dkxia.Enabled = True
+            dkxia.Enabled = (dkys > 1)
             dkshang.Enabled = True
 
         Else
@@ -99,7 +99,7 @@ Partial Public Class RibbonForm1
             WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
             RibbonPageGroup5.Text = " 第" + (dkys2 + 1 - dkys).ToString + "页"
             tz.Caption = "对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据加载完毕"
-            dkxia.Enabled = True
+            dkxia.Enabled = (dkys > 1)
             dkshang.Enabled = True
 
         End If
@@ -293,14 +293,14 @@ Partial Public Class RibbonForm1
 
     Private Sub BarButtonItem12_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem12.ItemClick
         jiesao = GetString(shuju, "介绍开始", """")
-        Dim 开始查找 As New ThreadStart(AddressOf 获取介绍)
+        Dim 开始查找 As New ParameterizedThreadStart(AddressOf 获取介绍)
         Dim 线程开始 As New Thread(开始查找)
-        线程开始.Start()
+        线程开始.Start(jiesao)
 
     End Sub
-    Private Sub 获取介绍()
+    Private Sub 获取介绍(ByVal jiesao As String)
         If jiesao = "" Then
-            MessageBox.Show("无法获取到正确的数据，请联系作者更新软件，联系QQ12345678", "数据错误", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            界面(Sub() MessageBox.Show("无法获取到正确的数据，请联系作者更新软件，联系QQ12345678", "数据错误", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1))
         Else
             jiesao = LobDotCn(jiesao, False)
             jiesao = GetString(jiesao, "<!-- 以下是正文 -->", "</div>")
@@ -319,7 +319,7 @@ Partial Public Class RibbonForm1
             jiesao = Regex.Replace(jiesao, "隐藏英雄密码\S*", "")
             jiesao = Regex.Replace(jiesao, "<span[\s\S]+?>", "")
             jiesao = jiesao.Trim
-            MessageBox.Show(jiesao, "地图介绍", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            界面(Sub() MessageBox.Show(jiesao, "地图介绍", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1))
 
         End If
     End Sub
@@ -334,22 +334,22 @@ Partial Public Class RibbonForm1
 
 
     Private Sub BarButtonItem10_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem10.ItemClick
-        If My.Computer.FileSystem.FileExists("魔兽地图内置下载器.exe") = False Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\魔兽地图内置下载器.exe") = False Then
             MsgBox("""魔兽地图内置下载器.exe""不存在，请不要删除或更改此文件！")
             Exit Sub
         Else
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\downurl.ini", "DownUrl[" & dx & "]Title[电信下载点]Name[" & dx & "]", False)
-            Shell(Application.StartupPath & "\魔兽地图内置下载器.exe", AppWinStyle.NormalFocus)
+            Shell("""" & Application.StartupPath & "\魔兽地图内置下载器.exe""", AppWinStyle.NormalFocus)
         End If
     End Sub
 
     Private Sub BarButtonItem13_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem13.ItemClick
-        If My.Computer.FileSystem.FileExists("魔兽地图内置下载器.exe") = False Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\魔兽地图内置下载器.exe") = False Then
             MsgBox("""魔兽地图内置下载器.exe""不存在，请不要删除或更改此文件！")
             Exit Sub
         Else
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\downurl.ini", "DownUrl[" & wt & "]Title[网通下载点]Name[" & dx & "]", False)
-            Shell(Application.StartupPath & "\魔兽地图内置下载器.exe", AppWinStyle.NormalFocus)
+            Shell("""" & Application.StartupPath & "\魔兽地图内置下载器.exe""", AppWinStyle.NormalFocus)
         End If
     End Sub
 
@@ -372,7 +372,7 @@ Partial Public Class RibbonForm1
             WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html")
             RibbonPageGroup6.Text = " 第" + (tdys2 + 1 - tdys).ToString + "页"
             tz.Caption = "TD塔类第" + (tdys2 + 1 - tdys).ToString + "页数据加载完毕"
-            tdxia.Enabled = True
+            tdxia.Enabled = (tdys > 1)
             tdshang.Enabled = True
 
         Else
@@ -389,7 +389,7 @@ Partial Public Class RibbonForm1
             WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html")
             RibbonPageGroup6.Text = " 第" + (tdys2 + 1 - tdys).ToString + "页"
             tz.Caption = "TD塔类第" + (tdys2 + 1 - tdys).ToString + "页数据加载完毕"
-            tdxia.Enabled = True
+            tdxia.Enabled = (tdys > 1)
             tdshang.Enabled = True
 
         End If
@@ -409,7 +409,7 @@ Partial Public Class RibbonForm1
         jsxia.Enabled = False
         jsys = jsys - 1
         分类翻页("角色扮演", "3", "内页_角色扮演.html", jsys, jsys2, WebBrowser5, RibbonPageGroup7)
-        jsxia.Enabled = True
+        jsxia.Enabled = (jsys > 1)
         jsshang.Enabled = True
     End Sub
 
@@ -427,7 +427,7 @@ Partial Public Class RibbonForm1
         bzxia.Enabled = False
         bzys = bzys - 1
         分类翻页("标准战役", "4", "内页_标准战役.html", bzys, bzys2, WebBrowser6, RibbonPageGroup8)
-        bzxia.Enabled = True
+        bzxia.Enabled = (bzys > 1)
         bzshang.Enabled = True
     End Sub
 
