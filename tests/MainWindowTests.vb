@@ -28,7 +28,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub FirstLoadWritesEachListAndTheHomePageThenFadesIn()
         Dim form As New RibbonForm1
+        ' A busy machine: the window's thread is slow to get out of Load. The loading thread must not change a control meanwhile.
+        Dim before As String = form.tz.Caption, meanwhile As String = Nothing
+        AddHandler form.Load, Sub()
+                                  Threading.Thread.Sleep(500)
+                                  meanwhile = form.tz.Caption
+                              End Sub
         form.Show()
+        Assert.Equal(before, meanwhile)
         Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is SplashScreen1)
         Assert.True(WaitFor(Function() form.Opacity = 1))
         Assert.Equal("所有数据加载完毕。", form.tz.Caption)

@@ -67,7 +67,8 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim jiazai As New System.Threading.Thread(AddressOf kaishi)
-        jiazai.Start()
+        ' Started from the message queue, once the window has recorded its thread: under Mono, Load comes first.
+        Me.BeginInvoke(New MethodInvoker(AddressOf jiazai.Start))
     End Sub
 
     ''' <summary>Runs a change to the window's controls on the window's own thread.</summary>

@@ -49,7 +49,8 @@ Partial Public Class RibbonForm1
         SplashScreen1.Show()
 
         Dim t As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf kaishi)) '定义个线程
-        t.Start()  '开始线程
+        ' Started from the message queue, once the window has recorded its thread: under Mono, Load comes first.
+        Me.BeginInvoke(New MethodInvoker(AddressOf t.Start))  '开始线程
 
     End Sub
 
