@@ -131,6 +131,10 @@ Public Class DownloaderTests
 
     <Fact>
     Public Sub AutoDownloadStartsOnOpenAndAutoCloseEndsTheDownloader()
+        ' Started while the window is still loading, the download changes the controls on the window's thread.
+        Prepare(settings:=Settings(NewFolder() & "\", True, False, False, "", False))
+        Dim form As Form4 = Open()
+        Assert.True(WaitFor(Function() form.Label3.Text = "下载完成", 60), form.zt.Text)
         Dim chosen As String = NewFolder()
         Prepare(settings:=Settings(chosen & "\", True, True, False, "", False))
         Using downloader As Process = StartDownloader(Folder)

@@ -168,9 +168,12 @@ Public Class Form4
                     End Sub)
         End Try
     End Sub
-    ''' <summary>Runs a change to the window's controls on the window's own thread.</summary>
+    ''' <summary>
+    ''' Runs a change to the window's controls on the window's own thread, and waits for it. Not Invoke:
+    ''' under Mono, Invoke runs it on the calling thread until the window has recorded its own, after Load.
+    ''' </summary>
     Private Sub jiemian(ByVal gai As MyInvoke)
-        Me.Invoke(gai)
+        Me.EndInvoke(Me.BeginInvoke(gai))
     End Sub
     Private Shared Function BatchQuoted(ByVal value As String) As String
         Dim text As String = value.Replace(Chr(34), "").Replace(vbCr, "").Replace(vbLf, "").Replace("%", "%%")
