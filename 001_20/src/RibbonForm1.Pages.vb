@@ -45,7 +45,7 @@ Partial Public Class RibbonForm1
             GetString = ""
         End If
     End Function
-    Private Sub Form1_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub RibbonForm1_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SplashScreen1.Show()
 
         Dim t As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf kaishi)) '定义个线程

@@ -29,7 +29,7 @@ Public Class Form4
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         daxiao()
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             If My.Computer.FileSystem.FileExists(Application.StartupPath & "\downurl.ini") = False Then
                 MessageBox.Show("未找到配置文件", "请不要单独运行", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
