@@ -122,7 +122,7 @@ Public Class DownloaderTests
         Dim form As Form4 = Open()
         Form4.fpath = Path.Combine(NewFolder(), "part")
         File.WriteAllBytes(Form4.fpath, {})
-        form.j = 1000
+        form.zongdaxiao = 1000
         form.s1 = 409600
         form.daxiao()
         ' Samples, newest first: 0, 409600, 0, 0, 0.

@@ -224,7 +224,7 @@ Partial Public Class RibbonForm1
         WebBrowser6.Visible = False
         WebBrowser7.Visible = False
         WebBrowser8.Visible = False
-        a = "99"
+        dangqianfenlei = "99"
     End Sub
     Private Sub BarButtonItem8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         tz.Caption = "正在加载防守地图..."

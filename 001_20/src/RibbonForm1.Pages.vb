@@ -13,23 +13,23 @@ Partial Public Class RibbonForm1
     Public Function LobDotCn(ByVal url_Link As String, ByVal IsGb2312 As Boolean) As String
         On Error Resume Next
         If Not InvokeRequired Then Application.DoEvents()
-        Dim lo As Object
-        Dim t As Object
-        Dim h As String
-        lo = CreateObject("Microsoft.XMLHttp")
-        lo.Open("GET", url_Link, False)
-        lo.Send()
+        Dim GetHtml As Object
+        Dim ResponseBody As Object
+        Dim temp As String
+        GetHtml = CreateObject("Microsoft.XMLHttp")
+        GetHtml.Open("GET", url_Link, False)
+        GetHtml.Send()
         ' Raw bytes are decoded with the system ANSI code page, not the page's declared charset,
         ' so the text is right only when those match.
         If IsGb2312 = True Then
-            t = lo.ResponseBody
-            h = System.Text.Encoding.Default.GetString(t)
+            ResponseBody = GetHtml.ResponseBody
+            temp = System.Text.Encoding.Default.GetString(ResponseBody)
         Else
-            t = lo.ResponseText
-            h = t.ToString
+            ResponseBody = GetHtml.ResponseText
+            temp = ResponseBody.ToString
         End If
-        lo = Nothing
-        Return h
+        GetHtml = Nothing
+        Return temp
     End Function
     Public Function GetString(ByVal PostString As String, ByVal StartString As String, ByVal EndString As String) As String
         Dim StartPos, EndPos As Integer
@@ -48,9 +48,9 @@ Partial Public Class RibbonForm1
     Private Sub RibbonForm1_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SplashScreen1.Show()
 
-        Dim t As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf kaishi)) '定义个线程
+        Dim jiazai As New System.Threading.Thread(AddressOf kaishi) '定义个线程
         ' Started from the message queue, once the window has recorded its thread: under Mono, Load comes first.
-        Me.BeginInvoke(New MethodInvoker(AddressOf t.Start))  '开始线程
+        Me.BeginInvoke(New MethodInvoker(AddressOf jiazai.Start))  '开始线程
 
     End Sub
 
@@ -79,69 +79,69 @@ Partial Public Class RibbonForm1
     Private Sub Tool_Top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonControl.Click
 
         If RibbonControl.SelectedPage.Text = "最新地图" Then
-            If a <> "1" Then
+            If dangqianfenlei <> "1" Then
 
                 下载地址关闭()
                 隐藏web()
                 WebBrowser1.Visible = True
                 官方()
             End If
-            a = "1"
+            dangqianfenlei = "1"
         End If
         If RibbonControl.SelectedPage.Text = "防守地图" Then
-            If a <> "2" Then
+            If dangqianfenlei <> "2" Then
 
                 下载地址关闭()
                 隐藏web()
                 WebBrowser2.Visible = True
                 官方()
             End If
-            a = "2"
+            dangqianfenlei = "2"
         End If
 
         If RibbonControl.SelectedPage.Text = "对抗地图" Then
-            If a <> "3" Then
+            If dangqianfenlei <> "3" Then
 
                 下载地址关闭()
                 隐藏web()
                 WebBrowser3.Visible = True
                 官方()
             End If
-            a = "3"
+            dangqianfenlei = "3"
         End If
         If RibbonControl.SelectedPage.Text = "TD塔类" Then
-            If a <> "4" Then
+            If dangqianfenlei <> "4" Then
 
                 下载地址关闭()
                 隐藏web()
                 WebBrowser4.Visible = True
                 官方()
             End If
-            a = "4"
+            dangqianfenlei = "4"
         End If
         If RibbonControl.SelectedPage.Text = "角色扮演" Then
-            If a <> "5" Then
+            If dangqianfenlei <> "5" Then
 
                 下载地址关闭()
                 隐藏web()
                 WebBrowser5.Visible = True
                 官方()
             End If
-            a = "5"
+            dangqianfenlei = "5"
         End If
         If RibbonControl.SelectedPage.Text = "标准战役" Then
-            If a <> "6" Then
+            If dangqianfenlei <> "6" Then
 
                 下载地址关闭()
                 隐藏web()
                 WebBrowser6.Visible = True
                 官方()
             End If
-            a = "6"
+            dangqianfenlei = "6"
         End If
 
 
-        ' The search page does not check or set a, so every click here hides the other browsers
+        ' The search page does not check or set dangqianfenlei, so every click here hides the other browsers
         ' again.
         If RibbonControl.SelectedPage.Text = "地图搜索" Then
 

@@ -36,7 +36,7 @@ Partial Public Class RibbonForm1
     Dim tdys2 As Integer
     Dim jsys2 As Integer
     Dim bzys2 As Integer
-    Dim a As String
+    Dim dangqianfenlei As String
     Dim gfxw2 As String
     Dim jiesao As String
     Dim gg As String

@@ -10,7 +10,7 @@ Public Class Form4
     Public s4 As Integer
     Public s5 As Integer
     Public miao As Integer = 0
-    Public j As Long
+    Public zongdaxiao As Long
     Private timerClose As System.Threading.Timer
 
     Public Delegate Sub MyInvoke()
@@ -117,16 +117,16 @@ Public Class Form4
             Dim request As System.Net.WebRequest
             request = System.Net.WebRequest.Create(TextBox10.Text)
             Dim response As System.Net.WebResponse = request.GetResponse
-            j = response.ContentLength.ToString
+            zongdaxiao = response.ContentLength.ToString
             response.Close()
-            jiemian(Sub() Label1.Text = "文件大小：" & danwei(j))
+            jiemian(Sub() Label1.Text = "文件大小：" & danwei(zongdaxiao))
             jiemian(Sub() zt.Text = "开始下载文件...")
 
             Dim shikaishi As New MyInvoke(AddressOf jishikaishi)
             Me.BeginInvoke(shikaishi)
             Dim fr As New Net.WebClient()
             fr.DownloadFile(TextBox10.Text, fpath)
-            jiemian(Sub() Label2.Text = "已经下载：" & danwei(j))
+            jiemian(Sub() Label2.Text = "已经下载：" & danwei(zongdaxiao))
             jiemian(Sub() ProgressBar1.Value = 100)
             Dim news As String = "文件下载结束，共用时 " & miao & " 秒"
             jiemian(Sub() zt.Text = news)
@@ -207,7 +207,7 @@ Public Class Form4
                 Dim avgSpeed As Long = (s1 + s2 + s3 + s4 + s5) / 5
                 Label3.Text = "下载速度：" & danwei(avgSpeed) & "/S"
                 dangqian = fsize
-                ktime = FormatNumber(fsize / (j / 1000), 0)
+                ktime = FormatNumber(fsize / (zongdaxiao / 1000), 0)
                 If ktime > 1000 Then ktime = 1000
                 If ktime < 0 Then ktime = 0
                 ProgressBar1.Value = ktime
