@@ -90,7 +90,7 @@ Public Class Form1
             zxys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             zxys = zxys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing, False)
             界面(Sub() WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html"))
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页最新地图加载完毕，开始初始化内页_防守地图。")
@@ -104,7 +104,7 @@ Public Class Form1
             fsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             fsys = fsys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing, False)
             界面(Sub() WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html"))
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页防守地图加载完毕，开始初始化内页_对抗地图。")
@@ -118,7 +118,7 @@ Public Class Form1
             dkys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             dkys = dkys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing, False)
             界面(Sub() WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html"))
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页对抗地图加载完毕，开始初始化内页_TD塔类地图。")
@@ -132,7 +132,7 @@ Public Class Form1
             tdys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             tdys = tdys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing, False)
             界面(Sub() WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html"))
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页TD塔类加载完毕，开始初始化内页_角色扮演地图。")
@@ -146,7 +146,7 @@ Public Class Form1
             jsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             jsys = jsys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_角色扮演.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_角色扮演.html", TextBox1.Text & shuju_zuixing, False)
             界面(Sub() WebBrowser5.Navigate(Application.StartupPath & "\内页_角色扮演.html"))
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "内页角色扮演加载完毕，开始初始化内页_标准战役地图。")
@@ -160,7 +160,7 @@ Public Class Form1
             bzys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             bzys = bzys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_标准战役.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_标准战役.html", TextBox1.Text & shuju_zuixing, False)
             界面(Sub() WebBrowser6.Navigate(Application.StartupPath & "\内页_标准战役.html"))
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "正在加载官方新闻。")
@@ -173,11 +173,11 @@ Public Class Form1
 
             界面(Sub() tz.Text = jilu.Text & vbCrLf & "所有数据加载完毕。")
             界面(AddressOf 文字滚动处理)
-            界面(Sub() Me.Height = "597")
+            界面(Sub() Me.Height = 597)
             界面(AddressOf 下一页全开)
         Catch ex As Exception
             界面(Sub() MsgBox(ex.ToString))
-            界面(Sub() tz.Text = ex.Message.ToString)
+            界面(Sub() tz.Text = ex.Message)
         End Try
     End Sub
     Private Sub 内页地图处理()
@@ -216,7 +216,7 @@ Public Class Form1
     Private Sub zxxia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zxxia.Click
         zxxia.Enabled = False
         zxys = zxys - 1
-        If (zxys2 + 1 - zxys).ToString = 1 Then
+        If (zxys2 + 1 - zxys) = 1 Then
             tz.Text = jilu.Text & vbCrLf & "正在加载最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据..."
             文字滚动处理()
             shuju_zuixing = ""
@@ -226,7 +226,7 @@ Public Class Form1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             GroupControl1.Text = " 第" & (zxys2 + 1 - zxys).ToString & "页"
             tz.Text = jilu.Text & vbCrLf & "最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据加载完毕"
@@ -243,7 +243,7 @@ Public Class Form1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             GroupControl1.Text = " 第" & (zxys2 + 1 - zxys).ToString & "页"
             tz.Text = jilu.Text & vbCrLf & "最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据加载完毕"
@@ -260,7 +260,7 @@ Public Class Form1
 
     Private Sub zxshang_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zxshang.Click
         zxys = zxys + 1
-        If (zxys2 + 1 - zxys).ToString = 1 Then
+        If (zxys2 + 1 - zxys) = 1 Then
             zxshang.Enabled = False
             tz.Text = jilu.Text & vbCrLf & "正在加载最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据..."
             文字滚动处理()
@@ -271,7 +271,7 @@ Public Class Form1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             GroupControl1.Text = " 第" & (zxys2 + 1 - zxys).ToString & "页"
             tz.Text = jilu.Text & vbCrLf & "最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据加载完毕"
@@ -293,7 +293,7 @@ Public Class Form1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             GroupControl1.Text = " 第" & (zxys2 + 1 - zxys).ToString & "页"
             tz.Text = jilu.Text & vbCrLf & "最新地图第" & (zxys2 + 1 - zxys).ToString & "页数据加载完毕"

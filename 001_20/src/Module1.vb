@@ -5,11 +5,11 @@ Module Module1
     ''' </summary>
     Sub guan()
 
-        Form1.Height = "597"
+        Form1.Height = 597
 
     End Sub
     Sub kai()
-        Form1.Height = "627"
+        Form1.Height = 627
     End Sub
 
 End Module

@@ -14,7 +14,7 @@ Partial Public Class RibbonForm1
     Private Sub fsshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles fsshang.ItemClick
         '-----------防守-上一页-----------
         fsys = fsys + 1
-        If (fsys2 + 1 - fsys).ToString = 1 Then
+        If (fsys2 + 1 - fsys) = 1 Then
 
             fsshang.Enabled = False
             tz.Caption = "正在加载防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据..."
@@ -25,7 +25,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
             RibbonPageGroup4.Text = " 第" + (fsys2 + 1 - fsys).ToString + "页"
             tz.Caption = "防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据加载完毕"
@@ -47,7 +47,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
             RibbonPageGroup4.Text = " 第" + (fsys2 + 1 - fsys).ToString + "页"
             tz.Caption = "防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据加载完毕"
@@ -67,7 +67,7 @@ Partial Public Class RibbonForm1
         dkxia.Enabled = False
         dkys = dkys - 1
 
-        If (dkys2 + 1 - dkys).ToString = 1 Then
+        If (dkys2 + 1 - dkys) = 1 Then
 
 
             tz.Caption = "正在加载对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据..."
@@ -78,7 +78,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
             RibbonPageGroup5.Text = " 第" + (dkys2 + 1 - dkys).ToString + "页"
             tz.Caption = "对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据加载完毕"
@@ -95,7 +95,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
             RibbonPageGroup5.Text = " 第" + (dkys2 + 1 - dkys).ToString + "页"
             tz.Caption = "对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据加载完毕"
@@ -108,7 +108,7 @@ Partial Public Class RibbonForm1
     Private Sub dkshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles dkshang.ItemClick
         '-----------对抗-上一页-----------
         dkys = dkys + 1
-        If (dkys2 + 1 - dkys).ToString = 1 Then
+        If (dkys2 + 1 - dkys) = 1 Then
 
 
             dkshang.Enabled = False
@@ -120,7 +120,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
             RibbonPageGroup5.Text = " 第" + (dkys2 + 1 - dkys).ToString + "页"
             tz.Caption = "对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据加载完毕"
@@ -143,7 +143,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html")
             RibbonPageGroup5.Text = " 第" + (dkys2 + 1 - dkys).ToString + "页"
             tz.Caption = "对抗地图第" + (dkys2 + 1 - dkys).ToString + "页数据加载完毕"
@@ -357,7 +357,7 @@ Partial Public Class RibbonForm1
         '-----------TD塔类下一页-----------
         tdxia.Enabled = False
         tdys = tdys - 1
-        If (tdys2 + 1 - tdys).ToString = 1 Then
+        If (tdys2 + 1 - tdys) = 1 Then
 
 
             tz.Caption = "正在加载TD塔类第" + (tdys2 + 1 - tdys).ToString + "页数据..."
@@ -368,7 +368,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html")
             RibbonPageGroup6.Text = " 第" + (tdys2 + 1 - tdys).ToString + "页"
             tz.Caption = "TD塔类第" + (tdys2 + 1 - tdys).ToString + "页数据加载完毕"
@@ -385,7 +385,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text & shuju_zuixing, False)
             WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html")
             RibbonPageGroup6.Text = " 第" + (tdys2 + 1 - tdys).ToString + "页"
             tz.Caption = "TD塔类第" + (tdys2 + 1 - tdys).ToString + "页数据加载完毕"
@@ -464,7 +464,7 @@ Partial Public Class RibbonForm1
             shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
         End If
         内页地图处理()
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & wenjian, TextBox1.Text & shuju_zuixing.ToString, False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & wenjian, TextBox1.Text & shuju_zuixing, False)
         liulanqi.Navigate(Application.StartupPath & "\" & wenjian)
     End Sub
 

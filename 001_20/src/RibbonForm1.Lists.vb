@@ -15,7 +15,7 @@ Partial Public Class RibbonForm1
             zxys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             zxys = zxys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing, False)
             界面(Sub() WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html"))
             界面(Sub() tz.Caption = "内页最新地图加载完毕，开始初始化内页_防守地图。")
             shuju_zuixing = ""
@@ -27,7 +27,7 @@ Partial Public Class RibbonForm1
             fsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             fsys = fsys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing, False)
             界面(Sub() WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html"))
             界面(Sub() tz.Caption = "内页防守地图加载完毕，开始初始化内页_对抗地图。")
             shuju_zuixing = ""
@@ -39,7 +39,7 @@ Partial Public Class RibbonForm1
             dkys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             dkys = dkys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_对抗地图.html", TextBox1.Text + shuju_zuixing, False)
             界面(Sub() WebBrowser3.Navigate(Application.StartupPath & "\内页_对抗地图.html"))
             界面(Sub() tz.Caption = "内页对抗地图加载完毕，开始初始化内页_TD塔类地图。")
             shuju_zuixing = ""
@@ -51,7 +51,7 @@ Partial Public Class RibbonForm1
             tdys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             tdys = tdys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_TD塔类.html", TextBox1.Text + shuju_zuixing, False)
             界面(Sub() WebBrowser4.Navigate(Application.StartupPath & "\内页_TD塔类.html"))
             界面(Sub() tz.Caption = "内页TD塔类加载完毕，开始初始化内页_角色扮演地图。")
             shuju_zuixing = ""
@@ -63,7 +63,7 @@ Partial Public Class RibbonForm1
             jsys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             jsys = jsys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_角色扮演.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_角色扮演.html", TextBox1.Text + shuju_zuixing, False)
             界面(Sub() WebBrowser5.Navigate(Application.StartupPath & "\内页_角色扮演.html"))
             界面(Sub() tz.Caption = "内页角色扮演加载完毕，开始初始化内页_标准战役地图。")
             shuju_zuixing = ""
@@ -75,7 +75,7 @@ Partial Public Class RibbonForm1
             bzys2 = Val(GetString(shuju_zuixing, "页次:1/", " "))
             bzys = bzys2
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_标准战役.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_标准战役.html", TextBox1.Text + shuju_zuixing, False)
             界面(Sub() WebBrowser6.Navigate(Application.StartupPath & "\内页_标准战役.html"))
             界面(Sub() tz.Caption = "正在加载官方新闻。")
             gfxw = LobDotCn("http://blog.example/item/news.html", False)
@@ -95,7 +95,7 @@ Partial Public Class RibbonForm1
             界面(Sub() RibbonControl.Enabled = True)
 
         Catch ex As Exception
-            界面(Sub() tz.Caption = ex.Message.ToString)
+            界面(Sub() tz.Caption = ex.Message)
         End Try
         Me.BeginInvoke(New MethodInvoker(AddressOf Timer1.Start))
     End Sub
@@ -128,7 +128,7 @@ Partial Public Class RibbonForm1
     Private Sub zxxia_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zxxia.ItemClick
         zxxia.Enabled = False
         zxys = zxys - 1
-        If (zxys2 + 1 - zxys).ToString = 1 Then
+        If (zxys2 + 1 - zxys) = 1 Then
 
             tz.Caption = "正在加载最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据..."
             shuju_zuixing = ""
@@ -138,7 +138,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             RibbonPageGroup3.Text = " 第" + (zxys2 + 1 - zxys).ToString + "页"
             tz.Caption = "最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据加载完毕"
@@ -153,7 +153,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             RibbonPageGroup3.Text = " 第" + (zxys2 + 1 - zxys).ToString + "页"
             tz.Caption = "最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据加载完毕"
@@ -163,7 +163,7 @@ Partial Public Class RibbonForm1
     End Sub
     Private Sub zxshang_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zxshang.ItemClick
         zxys = zxys + 1
-        If (zxys2 + 1 - zxys).ToString = 1 Then
+        If (zxys2 + 1 - zxys) = 1 Then
             zxshang.Enabled = False
             tz.Caption = "正在加载最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据..."
             shuju_zuixing = ""
@@ -173,7 +173,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             RibbonPageGroup3.Text = " 第" + (zxys2 + 1 - zxys).ToString + "页"
             tz.Caption = "最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据加载完毕"
@@ -196,7 +196,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_最新地图.html", TextBox1.Text + shuju_zuixing, False)
             WebBrowser1.Navigate(Application.StartupPath & "\内页_最新地图.html")
             RibbonPageGroup3.Text = " 第" + (zxys2 + 1 - zxys).ToString + "页"
             tz.Caption = "最新地图第" + (zxys2 + 1 - zxys).ToString + "页数据加载完毕"
@@ -265,7 +265,7 @@ Partial Public Class RibbonForm1
     Private Sub fsxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles fsxia.ItemClick
         fsxia.Enabled = False
         fsys = fsys - 1
-        If (fsys2 + 1 - fsys).ToString = 1 Then
+        If (fsys2 + 1 - fsys) = 1 Then
 
             tz.Caption = "正在加载防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据..."
             shuju_zuixing = ""
@@ -275,7 +275,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing, False)
             WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
             RibbonPageGroup4.Text = " 第" + (fsys2 + 1 - fsys).ToString + "页"
             tz.Caption = "防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据加载完毕"
@@ -290,7 +290,7 @@ Partial Public Class RibbonForm1
                 shuju_zuixing = GetString(shuju, "<h2>下载列表</h2>", "<div class=""minbar"">")
             End If
             内页地图处理()
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing.ToString, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\内页_防守地图.html", TextBox1.Text + shuju_zuixing, False)
             WebBrowser2.Navigate(Application.StartupPath & "\内页_防守地图.html")
             RibbonPageGroup4.Text = " 第" + (fsys2 + 1 - fsys).ToString + "页"
             tz.Caption = "防守地图第" + (fsys2 + 1 - fsys).ToString + "页数据加载完毕"

@@ -107,7 +107,7 @@ Public Class Form4
 
 
             My.Computer.FileSystem.CreateDirectory(TextBox1.Text)
-            fpath = TextBox1.Text.ToString & "dralarex.org提供下载_" & TextBox2.Text.ToString
+            fpath = TextBox1.Text & "dralarex.org提供下载_" & TextBox2.Text
             jiemian(Sub() TextBox3.Text = fpath)
 
             jiemian(Sub() Label4.Text = "保存路径：")
@@ -117,7 +117,7 @@ Public Class Form4
             Dim request As System.Net.WebRequest
             request = System.Net.WebRequest.Create(TextBox10.Text)
             Dim response As System.Net.WebResponse = request.GetResponse
-            zongdaxiao = response.ContentLength.ToString
+            zongdaxiao = response.ContentLength
             response.Close()
             jiemian(Sub() Label1.Text = "文件大小：" & danwei(zongdaxiao))
             jiemian(Sub() zt.Text = "开始下载文件...")
@@ -149,7 +149,7 @@ Public Class Form4
             End If
         Catch ex1 As Exception
             Try
-                jiemian(Sub() zt.Text = ex1.Message.ToString)
+                jiemian(Sub() zt.Text = ex1.Message)
                 jiemian(Sub() zt.ForeColor = Color.Red)
             Catch ex11 As Exception
 
@@ -215,7 +215,7 @@ Public Class Form4
         Catch ex As Exception
             Dim exerror As Exception = ex
             Try
-                zt.Text = ex.Message.ToString
+                zt.Text = ex.Message
                 zt.ForeColor = Color.Red
             Catch ex1 As Exception
 
