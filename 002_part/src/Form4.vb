@@ -78,7 +78,6 @@ Public Class Form4
             Catch ex1 As Exception
             End Try
         Catch ex As Exception
-            Dim nametext As Exception = ex
 
         End Try
     End Sub
@@ -191,7 +190,6 @@ Public Class Form4
     Public Sub daxiao()
         Try
 
-            Dim fr As New Form4
             Dim fileInfo As System.IO.FileInfo
             fileInfo = New System.IO.FileInfo(fpath)
             Dim ktime As Double
@@ -213,7 +211,6 @@ Public Class Form4
                 ProgressBar1.Value = ktime
             End If
         Catch ex As Exception
-            Dim exerror As Exception = ex
             Try
                 zt.Text = ex.Message
                 zt.ForeColor = Color.Red
