@@ -497,7 +497,7 @@ Partial Public Class RibbonForm1
         If tiaomu.Count = 0 Then Exit Sub
         If pd >= tiaomu.Count Then pd = 0
         Dim biaoqian() As Label = {Label1, Label2, Label3, Label4}
-        For i As Integer = 0 To 3
+        For i As Integer = 0 To biaoqian.Length - 1
             If pd + i < tiaomu.Count Then
                 Dim tiao() As String = Split(tiaomu(pd + i), "|")
                 biaoqian(i).Text = tiao(0)
@@ -509,7 +509,7 @@ Partial Public Class RibbonForm1
             ' Mono leaves some of the labels under the ribbon until they are raised.
             biaoqian(i).BringToFront()
         Next
-        pd = pd + 4
+        pd = pd + biaoqian.Length
     End Sub
 
     Private Sub Label1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.Click, Label2.Click, Label3.Click, Label4.Click

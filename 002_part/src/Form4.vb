@@ -133,7 +133,7 @@ Public Class Form4
 
             Me.BeginInvoke(shijieshu)
             jiemian(Sub() Label3.Text = "下载完成")
-            jiemian(Sub() ProgressBar1.Value = 1000)
+            jiemian(Sub() ProgressBar1.Value = ProgressBar1.Maximum)
             If panduan.Text = "gengxin" Then
                 Shell("""" & Application.StartupPath & "\dralarex.org提供下载_更新.exe""")
             End If
@@ -205,8 +205,8 @@ Public Class Form4
                 Dim avgSpeed As Long = (s1 + s2 + s3 + s4 + s5) / 5
                 Label3.Text = "下载速度：" & danwei(avgSpeed) & "/S"
                 dangqian = fsize
-                ktime = FormatNumber(fsize / (zongdaxiao / 1000), 0)
-                If ktime > 1000 Then ktime = 1000
+                ktime = FormatNumber(fsize / (zongdaxiao / ProgressBar1.Maximum), 0)
+                If ktime > ProgressBar1.Maximum Then ktime = ProgressBar1.Maximum
                 If ktime < 0 Then ktime = 0
                 ProgressBar1.Value = ktime
             End If
